@@ -57,6 +57,15 @@ Public Class Dialog1
         Form3.Refresh()
         Me.Refresh()
     End Sub
+    Private Sub Save_Button_Click(sender As System.Object, e As System.EventArgs)
+        Form2.Timer1.Interval = DelayControl.Value * 1000
+        Form1.Zoom = ZoomControl.Value
+        Form1.LensPosition = LensPositionBox.SelectedIndex
+        Form2.Size = Form3.ClientSize
+        Form1.UpdateLens()
+        ' Then as Cancel: Form3 hidden, the switch restored, the dialog closed.
+        Cancel_Button_Click(sender, e)
+    End Sub
     Private Sub Cancel_Button_Click(sender As System.Object, e As System.EventArgs) Handles Cancel_Button.Click
         Form3.Enabled = False
         Form3.Hide()

@@ -47,6 +47,34 @@ Public Class Form1
         AddHandler Me.Load, AddressOf Form1_Load
     End Sub
 
+    Private Sub Form1_Load(sender As Object, e As System.EventArgs)
+        ' The defaults that "Restore default settings" gives.
+        Form2.Timer1.Interval = 2000
+        Zoom = 2
+        LensPosition = 0
+        Form2.Size = New Size(200, 36)
+        UpdateLens()
+        ' The designer's label reads "BigType is ON": the button handler keeps everything in step.
+        SwitchButton_Click(sender, e)
+    End Sub
+
+    ' The lens geometry that follows from Zoom, LensPosition and the lens (Form2) size.
+    Public Shared Sub UpdateLens()
+        ZoomedSize = New Size(Form2.Width / Zoom, Form2.Height / Zoom)
+        LensBmp = New Bitmap(ZoomedSize.Width, ZoomedSize.Height)
+        ' Upon the cursor the lens covers the captured area, so it is hidden during the capture;
+        ' above or below, it sits just clear of that area.
+        HideLens = (LensPosition = 0)
+        Select Case LensPosition
+            Case 1
+                LensOffset = -(Form2.Height + ZoomedSize.Height) / 2
+            Case 2
+                LensOffset = (Form2.Height + ZoomedSize.Height) / 2
+            Case Else
+                LensOffset = 0
+        End Select
+    End Sub
+
     Private Sub KbHook_KeyUp(Keycode As System.Windows.Forms.Keys) Handles KbHook.KeyUp
         Dim Pos As New Point
         Dim GUI As New GUITHREADINFO
