@@ -28,7 +28,7 @@ Public Class BigTypeTests
         GC.WaitForPendingFinalizers()
     End Sub
 
-    Friend Shared Sub Pump(Optional Until As Func(Of Boolean) = Nothing, Optional Milliseconds As Integer = 1000)
+    Private Shared Sub Pump(Optional Until As Func(Of Boolean) = Nothing, Optional Milliseconds As Integer = 1000)
         Dim Watch = Stopwatch.StartNew()
         While Watch.ElapsedMilliseconds < Milliseconds AndAlso (Until Is Nothing OrElse Not Until())
             Application.DoEvents()
