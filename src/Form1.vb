@@ -97,7 +97,12 @@ Public Class Form1
             ' GetGUIThreadInfo fails unless cbSize is set first. Thread id 0 asks for the
             ' foreground thread.
             GUI.cbSize = Marshal.SizeOf(GUI)
-            GetGUIThreadInfo(0, GUI)
+            If GetGUIThreadInfo(0, GUI) = 0 OrElse GUI.hwndCaret = IntPtr.Zero Then
+                ' The call failed or the window has no caret: there is no typing spot to show, so the
+                ' lens stays as it was and its display time counts from this key.
+                Form2.Timer1.Start()
+                Exit Sub
+            End If
             Pos.X = GUI.rcCaret.rLeft
             ' This is the caret's vertical midpoint: a top of 100 and a bottom of 120 give Y 110.
             Pos.Y = GUI.rcCaret.rTop + CInt((GUI.rcCaret.rBottom - GUI.rcCaret.rTop) / 2)

@@ -170,6 +170,12 @@ int GetGUIThreadInfo(uint32_t threadId, GUITHREADINFO *info)
     if (focus == None || focus == PointerRoot)
         focus = DefaultRootWindow(d);
     XQueryPointer(d, focus, &root, &child, &rootX, &rootY, &x, &y, &mask);
+    /* Keys that reach the bare desktop (the root window, no window under the pointer) have no caret. */
+    if (focus == root && child == None) {
+        info->hwndFocus = info->hwndCaret = NULL;
+        info->rcCaret = (RECT){0, 0, 0, 0};
+        return 1;
+    }
     info->hwndFocus = info->hwndCaret = (void *)focus;
     info->rcCaret = (RECT){x, y - 8, x + 1, y + 8};
     return 1;

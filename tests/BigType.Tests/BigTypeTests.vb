@@ -105,6 +105,11 @@ Public Class BigTypeTests
         Xdotool("key b")
         Pump(Milliseconds:=600)
         Assert.True(Lens.Visible)
+        ' A key where there is no caret (the bare desktop, to the stand-in) leaves the lens as it was.
+        TypeAt(New Point(1000, 740), "c")
+        Pump(Milliseconds:=300)
+        Assert.True(Lens.Visible)
+        Assert.Equal(New Point(Caret.X - 100, Caret.Y - 18), Lens.Location)
         Pump(Function() Not Lens.Visible, 3000)
         Assert.False(Lens.Visible)
     End Sub
@@ -112,7 +117,7 @@ Public Class BigTypeTests
     <Fact>
     Public Sub KeysThatTypeNothingOrEnterTabEsc_AndTheOffSwitch_ShowNoLens()
         Dim Lens = Forms.Form2
-        TypeAt(New Point(60, 60), "Return Tab Escape Shift_L Left Down")
+        TypeAt(Main.PointToScreen(New Point(60, 60)), "Return Tab Escape Shift_L Left Down")
         Pump()
         Assert.False(Lens.Visible)
         Main.SwitchButton.PerformClick()
@@ -258,7 +263,7 @@ Public Class ProgramTests
             End While
             Assert.True(Geometry.ContainsKey("HEIGHT"))
             Assert.False(Program.HasExited)
-            BigTypeTests.TypeAt(New Point(60, 60), "a")
+            BigTypeTests.TypeAt(New Point(Geometry("X") + 60, Geometry("Y") + 60), "a")
             ' The Quit button's centre, (284, 146) in the designer's 334x170 client area, scaled as shown.
             BigTypeTests.Xdotool("mousemove --window " & Geometry("WINDOW") & " " & 284 * Geometry("WIDTH") \ 334 & " " & 146 * Geometry("HEIGHT") \ 170)
             Threading.Thread.Sleep(300)
