@@ -72,5 +72,9 @@ Public Class Dialog1
         Form1.Switch = SwitchState
         Me.Close()
     End Sub
+    Private Sub Dialog1_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        ' Closed from its title bar too, the dialog gives the magnifier back its on/off state.
+        Form1.Switch = SwitchState
+    End Sub
 
 End Class

@@ -149,6 +149,9 @@ Public Class BigTypeTests
         Assert.Equal(2.0F, Form1.Zoom)
         Assert.Equal(0, Form1.LensPosition)
         Assert.Equal(New Size(200, 36), Forms.Form2.Size)
+        ' Closed from its title bar, the dialog too gives the magnifier back its state.
+        OpenSetup().Close()
+        Assert.True(Form1.Switch)
     End Sub
 
     <Fact>
