@@ -161,6 +161,12 @@ Public Class Form1
         End If
     End Sub
 
+    ' Mono's NotifyIcon does not join the components container that Dispose empties, and its
+    ' finalizer then hangs or crashes the exit: it is disposed with the form here.
+    Private Sub Form1_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        NotifyIcon1.Dispose()
+    End Sub
+
     Private Sub QuitButton_Click(sender As System.Object, e As System.EventArgs) Handles QuitButton.Click
         Me.Close()
     End Sub

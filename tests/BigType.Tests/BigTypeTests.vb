@@ -244,14 +244,16 @@ Public Class BigTypeTests
 
 End Class
 
-' As a user runs it, with no other BigType window open: the program starts, a key goes through the hook,
-' and Quit ends the process.
+' As a user runs it, with no other BigType window open and a desktop with a system tray (icewm's): the
+' program starts, a key goes through the hook, and Quit ends the process cleanly.
 Public Class ProgramTests
 
     <Fact>
     Public Sub Program_StartsAndQuitEndsIt()
         ' The program's own build output, beside its dependencies, as the README's start command runs it.
         Dim Exe = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory.Replace("tests/BigType.Tests", "src"), "BigType.exe")
+        Dim WindowManager = Process.Start(New ProcessStartInfo("icewm") With {.UseShellExecute = False})
+        Threading.Thread.Sleep(1500)
         Dim Program = Process.Start(New ProcessStartInfo("mono", """" & Exe & """") With {.UseShellExecute = False})
         Try
             ' WIDTH and HEIGHT of the program's window, once it is shown.
@@ -272,8 +274,11 @@ Public Class ProgramTests
             Threading.Thread.Sleep(300)
             BigTypeTests.Xdotool("click 1")
             Assert.True(Program.WaitForExit(10000))
+            Assert.Equal(0, Program.ExitCode)
         Finally
             If Not Program.HasExited Then Program.Kill()
+            WindowManager.Kill()
+            WindowManager.WaitForExit()
         End Try
     End Sub
 
