@@ -15,7 +15,7 @@ Public Class Dialog1
         Form1.Switch = False
 
         'Loads previous setting values except from lens size
-        DelayControl.Value = Form2.Timer1.Interval() / 1000
+        DelayControl.Value = Form2.Timer1.Interval / 1000
         ' Form1.Zoom must lie between 1.1 and 10, the control's range, or setting Value throws.
         ZoomControl.Value = Form1.Zoom
         Dim LensPositions As String() = _
@@ -35,7 +35,7 @@ Public Class Dialog1
             .ShowIcon = False
             .ShowInTaskbar = False
             .Text = "Resize me"
-            .ClientSize = New Size(Form2.Size())
+            .ClientSize = Form2.Size
             .Label1.Text = "Resize me!" & vbCrLf & "Size in pixels= " & .ClientSize.ToString()
         End With
 
